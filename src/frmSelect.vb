@@ -104,6 +104,9 @@ Friend Class frmSelect
                 frmResults.txtResults.Text = frmResults.txtResults.Text & "-----------------------------------" & vbNewLine
 
                 For i = 0 To intTotNoOfFiles - 1
+                    'A file that is not scanned is reported as unknown.
+                    FoundType = "Unknown!"
+
                     'Update GUI to display status 
                     frmStatus.lblStatus.Text = "Processing file " & i + 1 & " of " & intTotNoOfFiles
                     ' filSelect.Items holds bare names from the browsed folder, so the folder path
