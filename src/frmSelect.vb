@@ -174,6 +174,7 @@ Friend Class frmSelect
                                 FileCopy(FN, FileResults)
                             End If
                         End If
+                        varStatus.Close()
                     End If
                     frmStatus.lblFileType.Text = FoundType
 

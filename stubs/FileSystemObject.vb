@@ -51,5 +51,9 @@ Namespace Global.Scripting
 		Public Function Read(ByVal Characters As Integer) As String
 			Return System.Text.Encoding.GetEncoding(1252).GetString(Reader.ReadBytes(Characters))
 		End Function
+
+		Public Sub Close()
+			Reader.Close()
+		End Sub
 	End Class
 End Namespace
