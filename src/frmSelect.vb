@@ -383,14 +383,14 @@ Friend Class frmSelect
 	''' <summary>
 	''' Creates its own FileSystemObject, so it can be called without the one in cmdOK_Click.
 	''' </summary>
-	Public Function DirectoryExists(ByRef Dir_Renamed As String) As Boolean
+	Public Function DirectoryExists(ByRef FolderPath As String) As Boolean
         'Used to determine if directory already exists.
         Dim FSO As Object
 		
 		FSO = Nothing
 		FSO = CreateObject("Scripting.FileSystemObject")
 		'Check if directory already exists in FSO
-		DirectoryExists = FSO.FolderExists(Dir_Renamed)
+		DirectoryExists = FSO.FolderExists(FolderPath)
 	End Function
 	
 	Private Sub btnBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowse.Click
