@@ -82,11 +82,11 @@ Friend Class frmSelect
                     ' processed.
                     MkDir(DestinFolderPath)
                 Else
-                    Dim FolderExists As Short
-                    FolderExists = MsgBox("Result directory already exists. Overwrite?", MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo)
-                    ' 6 is the Yes result of the message box. The existing results folder and
-                    ' everything in it are deleted before it is recreated.
-                    If FolderExists = 6 Then
+                    Dim OverwriteAnswer As Short
+                    OverwriteAnswer = MsgBox("Result directory already exists. Overwrite?", MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo)
+                    ' On Yes, the existing results folder and everything in it are deleted before
+                    ' it is recreated.
+                    If OverwriteAnswer = MsgBoxResult.Yes Then
                         FSO.DeleteFolder(DestinFolderPath)
                         MkDir(DestinFolderPath)
                     Else
