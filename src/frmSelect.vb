@@ -25,7 +25,6 @@ Friend Class frmSelect
 		
 		FileResults = ""
 		FoundType = ""
-		FSO = Nothing
 		
 		Dim strFileOutput As String = Nothing
 		
@@ -387,7 +386,6 @@ Friend Class frmSelect
         'Used to determine if directory already exists.
         Dim FSO As Object
 		
-		FSO = Nothing
 		FSO = CreateObject("Scripting.FileSystemObject")
 		'Check if directory already exists in FSO
 		DirectoryExists = FSO.FolderExists(FolderPath)
