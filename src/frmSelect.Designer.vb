@@ -32,7 +32,7 @@ Partial Class frmSelect
 		Me.Label1 = New System.Windows.Forms.Label
 		Me.PictureBox1 = New System.Windows.Forms.PictureBox
 		Me.FolderBrowserDialog1 = New System.Windows.Forms.FolderBrowserDialog
-		Me.txtDestinFolder = New System.Windows.Forms.TextBox
+		Me.txtSourceFolder = New System.Windows.Forms.TextBox
 		Me.btnBrowse = New System.Windows.Forms.Button
 		Me.Label3 = New System.Windows.Forms.Label
 		CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -112,13 +112,13 @@ Partial Class frmSelect
 		'
 		Me.FolderBrowserDialog1.ShowNewFolderButton = False
 		'
-		'txtDestinFolder
+		'txtSourceFolder
 		'
-		Me.txtDestinFolder.Location = New System.Drawing.Point(24, 117)
-		Me.txtDestinFolder.Name = "txtDestinFolder"
-		Me.txtDestinFolder.ReadOnly = True
-		Me.txtDestinFolder.Size = New System.Drawing.Size(232, 20)
-		Me.txtDestinFolder.TabIndex = 8
+		Me.txtSourceFolder.Location = New System.Drawing.Point(24, 117)
+		Me.txtSourceFolder.Name = "txtSourceFolder"
+		Me.txtSourceFolder.ReadOnly = True
+		Me.txtSourceFolder.Size = New System.Drawing.Size(232, 20)
+		Me.txtSourceFolder.TabIndex = 8
 		'
 		'btnBrowse
 		'
@@ -157,7 +157,7 @@ Partial Class frmSelect
 		Me.ClientSize = New System.Drawing.Size(417, 285)
 		Me.Controls.Add(Me.Label3)
 		Me.Controls.Add(Me.btnBrowse)
-		Me.Controls.Add(Me.txtDestinFolder)
+		Me.Controls.Add(Me.txtSourceFolder)
 		Me.Controls.Add(Me.PictureBox1)
 		Me.Controls.Add(Me.filSelect)
 		Me.Controls.Add(Me.cmdCancel)
@@ -182,7 +182,7 @@ Partial Class frmSelect
 	End Sub
 	Public WithEvents PictureBox1 As System.Windows.Forms.PictureBox
 	Friend WithEvents FolderBrowserDialog1 As System.Windows.Forms.FolderBrowserDialog
-	Friend WithEvents txtDestinFolder As System.Windows.Forms.TextBox
+	Friend WithEvents txtSourceFolder As System.Windows.Forms.TextBox
 	Public WithEvents btnBrowse As System.Windows.Forms.Button
 	Public WithEvents Label3 As System.Windows.Forms.Label
 #End Region 

@@ -35,7 +35,7 @@ Friend Class frmSelect
             MsgBox("This program requires the ""Windows Scripting Host"". Please download and install Windows Scripting from msdn.microsoft.com/scripting")
         Else
             'Check weather the user has chosen a valid folder for source of files
-            If txtDestinFolder.Text = "" Then
+            If txtSourceFolder.Text = "" Then
                 MsgBox("Please select a folder to run GalsaNix", MsgBoxStyle.OkOnly + MsgBoxStyle.Information)
             Else
 
@@ -47,7 +47,7 @@ Friend Class frmSelect
                 intRecoveredFiles = 0
 
                 'Sets source path of folder for use later in the code
-                SourceFolderPath = txtDestinFolder.Text
+                SourceFolderPath = txtSourceFolder.Text
 
                 'Scans the files for chk signature and exits if none found
                 ChkStatus = False
@@ -398,10 +398,10 @@ Friend Class frmSelect
         FolderBrowserDialog1.ShowDialog()
         ' Cancelling the dialog leaves SelectedPath unchanged, so an empty path is caught by the
         ' check in cmdOK_Click.
-        txtDestinFolder.Text = FolderBrowserDialog1.SelectedPath
+        txtSourceFolder.Text = FolderBrowserDialog1.SelectedPath
 		' Setting Path refills filSelect with that folder's files, and cmdOK_Click reads its items
 		' by index.
-		filSelect.Path = txtDestinFolder.Text
+		filSelect.Path = txtSourceFolder.Text
 	End Sub
 	
     Private Sub frmSelect_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -79,7 +79,7 @@ Public Class frmSelectTests
 		Dim Form As GalsaNix.frmSelect = GalsaNix.My.Forms.frmSelect
 
 		Form.Show()
-		Form.txtDestinFolder.Text = Folder
+		Form.txtSourceFolder.Text = Folder
 		Form.filSelect.Path = Folder
 		Form.cmdOk.PerformClick()
 		Form.Hide()
