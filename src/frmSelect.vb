@@ -21,7 +21,7 @@ Friend Class frmSelect
 		Dim intTotNoOfFiles As Short
 		Dim intRecoveredFiles As Integer
 		Dim ChkStatus, FolderReturn As Boolean
-		Dim varStatus As Object
+		Dim varTextStream As Object
 		
 		FileResults = ""
 		FoundType = ""
@@ -126,7 +126,7 @@ Friend Class frmSelect
                     If FSO.GetFile(FN).Size > 0 Then 'Checks file is not zero bytes.
                         ' Mode 1 opens the file for reading. read(90) returns fewer than 90
                         ' characters for a shorter file.
-                        varStatus = FSO.OpenTextFile(FN, 1S)
+                        varTextStream = FSO.OpenTextFile(FN, 1S)
 
                         'Checks weather file is suitable for processing.
                         ChkStatus = CheckSourceFile(filSelect.Items(i))
@@ -135,7 +135,7 @@ Friend Class frmSelect
                         If ChkStatus = True Then
 
                             'Column 90 should be long enough for signature scanning.
-                            Header = varStatus.read(90) 'Temporarily read file to see if forensic signature can be found at start of file.
+                            Header = varTextStream.read(90) 'Temporarily read file to see if forensic signature can be found at start of file.
 
                             'Below function checks the Hex format of each byte and converts to hex
                             For j = 1 To Len(Header)
@@ -173,7 +173,7 @@ Friend Class frmSelect
                                 FileCopy(FN, FileResults)
                             End If
                         End If
-                        varStatus.Close()
+                        varTextStream.Close()
                     End If
                     frmStatus.lblFileType.Text = FoundType
 
@@ -192,7 +192,7 @@ Friend Class frmSelect
                     ' FileResults collects hex digits and is then reused for the destination path,
                     ' so it must be emptied before the next file's bytes are appended.
                     FileResults = ""
-                    varStatus = Nothing
+                    varTextStream = Nothing
                     frmStatus.lblFileName.Text = ""
                     frmStatus.lblFileType.Text = ""
                 Next i
